@@ -47,6 +47,7 @@ Partial Class Form1
     Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents cp3 As Bunifu.Framework.UI.BunifuCheckbox
+    Friend WithEvents cp1 As Bunifu.Framework.UI.BunifuCheckbox
     Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox

@@ -77,4 +77,56 @@ Partial Public Class Form1
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    'Locks the user's choices while a connection runs, and unlocks them after.
+    Private Function Choices() As Control()
+        Return {accountPanel, BunifuDropdown1, vpnServer, vpnNetwork, BunifuDropdown2, BunifuDropdown3, BunifuSwitch1, BunifuSwitch2, cp1, cp3}
+    End Function
+
+    Private Sub CloseButtons()
+        For Each choice As Control In Choices()
+            choice.Enabled = False
+        Next
+    End Sub
+
+    Private Sub OpenButtons()
+        For Each choice As Control In Choices()
+            choice.Enabled = True
+        Next
+        vpnNetwork.Enabled = Not BunifuSwitch1.Value
+    End Sub
+
+    Private Sub mestart()
+        Shell(Application.StartupPath + "\lib\mestart.dll", vbHide)
+    End Sub
+
+    ''' <summary>
+    ''' Each line that a started program prints goes to myLogs and to the logs window, on the
+    ''' window's thread.
+    ''' </summary>
+    Private Sub OutputHandler(sender As Object, e As DataReceivedEventArgs)
+        BeginInvoke(Sub()
+                        myLogs.AppendText(e.Data & vbCrLf)
+                        frmLogs.AddLog(e.Data)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Asks the provider's account service about the account in Textbox1 and Textbox2, and shows
+    ''' its answer.
+    ''' </summary>
+    Public Sub CheckAcc()
+        If Textbox1.Text = "" And Textbox2.Text = "" Then
+            MsgBox("Please input your Account information", MsgBoxStyle.Critical)
+            Return
+        End If
+        Try
+            Dim client As New System.Net.WebClient
+            Dim account As New System.Collections.Specialized.NameValueCollection From {{"user", Textbox1.Text}, {"pass", Textbox2.Text}}
+            Dim answer As String = Encoding.UTF8.GetString(client.UploadValues(ConfigurationManager.AppSettings("AccountService"), account))
+            MsgBox(answer, vbInformation, "BradeMex Main")
+        Catch ex As Exception
+            MsgBox("Please check your internet connection.", vbInformation, "Unable to Connect")
+        End Try
+    End Sub
+
 End Class

@@ -1,0 +1,78 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Starts the program's own Form1 once, on a UI thread of its own, as Sub Main starts it, with the
+''' stand-ins laid out in Application.StartupPath, and lets the tests work it from their threads.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Stubs As String = IO.Path.GetFullPath(IO.Path.Combine(AppContext.BaseDirectory, "../../../../stubs"))
+    Private Main As BradeMex.Form1
+    Private Service As Process
+
+    Public Function Form() As BradeMex.Form1
+        SyncLock Stubs
+            If Main Is Nothing Then Start()
+        End SyncLock
+        Return Main
+    End Function
+
+    Private Sub Start()
+        Environment.CurrentDirectory = Application.StartupPath
+        Environment.SetEnvironmentVariable("PATH", Stubs & "/path:" & Environment.GetEnvironmentVariable("PATH"))
+        Process.Start("sh", Stubs & "/layout.sh " & Application.StartupPath).WaitForExit()
+        Service = Process.Start("python3", Stubs & "/account-service.py 8712")
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Service.Kill()
+        Dim started As Form1 = Nothing
+        Dim thread As New Thread(Sub()
+                                     started = BradeMex.My.MyProject.Forms.Form1
+                                     BradeMex.Program.Main()
+                                 End Sub)
+        thread.IsBackground = True
+        thread.Start()
+        Do Until started IsNot Nothing AndAlso started.IsHandleCreated
+            Thread.Sleep(100)
+        Loop
+        Main = started
+        Thread.Sleep(1000)
+    End Sub
+
+    Public Function OnUi(Of T)(work As Func(Of T)) As T
+        Return CType(Form().Invoke(work), T)
+    End Function
+
+    Public Sub OnUi(work As Action)
+        Form().Invoke(work)
+    End Sub
+
+    Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 15) As Boolean
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do Until OnUi(condition)
+            If Now > deadline Then Return False
+            Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Runs work on the UI thread, closes the message box it shows, and returns its text.</summary>
+    Public Function MessageOf(work As Action) As String
+        Dim text As String = Nothing
+        OnUi(Sub()
+                 Dim watcher As New System.Windows.Forms.Timer With {.Interval = 100}
+                 AddHandler watcher.Tick, Sub()
+                                              For Each open As Form In Application.OpenForms
+                                                  If open.GetType().Name = "MessageBoxForm" Then
+                                                      text = CStr(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open))
+                                                      watcher.Stop()
+                                                      open.Close()
+                                                      Exit For
+                                                  End If
+                                              Next
+                                          End Sub
+                 watcher.Start()
+                 work()
+                 watcher.Stop()
+             End Sub)
+        Return text
+    End Function
+End Module
