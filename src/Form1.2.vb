@@ -558,6 +558,29 @@ Partial Public Class Form1
         serverholder.SelectedIndex = vpnServer.selectedIndex
     End Sub
 
+    ''' <summary>
+    ''' Offers the tiers that the server config holds: each op handler adds its tier to
+    ''' BunifuDropdown1.
+    ''' </summary>
+    Private Sub jsonreader_TextChanged(sender As Object, e As EventArgs) Handles jsonreader.TextChanged
+        Try
+            Dim tiers As JObject = JObject.Parse(jsonreader.Text)
+            If tiers("Premium") IsNot Nothing Then op1.Text = "Premium"
+            If tiers("VIP") IsNot Nothing Then op2.Text = "VIP"
+            If tiers("Private") IsNot Nothing Then op3.Text = "Private"
+        Catch
+            MsgBox("Invalid Json File", vbCritical, "Error")
+        End Try
+    End Sub
+
+    Private Sub vpnNetwork_onItemSelected(sender As Object, e As EventArgs) Handles vpnNetwork.onItemSelected
+        proxyholder.SelectedIndex = vpnNetwork.selectedIndex
+        portholder.SelectedIndex = vpnNetwork.selectedIndex
+        payloadholder.SelectedIndex = vpnNetwork.selectedIndex
+        sniholder.SelectedIndex = vpnNetwork.selectedIndex
+        messageholder.SelectedIndex = vpnNetwork.selectedIndex
+    End Sub
+
     Private Sub ChromeCheckbox1_Click(sender As Object, e As EventArgs) Handles ChromeCheckbox1.Click
         ' A checked box shows the text in clear, and an unchecked box masks it.
         Textbox2.isPassword = Not ChromeCheckbox1.Checked

@@ -28,7 +28,7 @@ Partial Public Class Form1
     'VPN
     Public vpn As String
     Public vpn2 As String
-    Dim objProcess As Process
+    Dim objProcess As New Process
     Dim strOutput As String
     Public ssl As String
     Dim TAP As String
@@ -66,7 +66,7 @@ Partial Public Class Form1
     Dim Bitvise As Process
     Dim respiteinj As Process
 
-    Dim stopwatch As Stopwatch
+    Dim stopwatch As New Stopwatch
     Dim Xmove As Integer
     ''' <summary>
     ''' Both variables are Single, because in VB.NET the As clause applies to every name in the
@@ -76,6 +76,12 @@ Partial Public Class Form1
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        formlogs = frmLogs
+        jsonreader.Text = IO.File.ReadAllText(Application.StartupPath & "\data\config.json")
+        intro.Start()
+    End Sub
 
     'Locks the user's choices while a connection runs, and unlocks them after.
     Private Function Choices() As Control()

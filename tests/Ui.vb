@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program's own Form1 once, on a UI thread of its own, as Sub Main starts it, with the
 ''' stand-ins laid out in Application.StartupPath, and lets the tests work it from their threads.
