@@ -29,6 +29,18 @@ Partial Public Class Form1
         End Try
 
     End Sub
+    ''' <summary>
+    ''' While a connection starts, what nmdvpn has logged since the last read goes to myLogs and to
+    ''' logholder, whose handler keeps its tail and empties the log.
+    ''' </summary>
+    Private Sub TimerLog_Tick(sender As Object, e As EventArgs) Handles TimerLog.Tick
+        Try
+            Dim log As String = File.ReadAllText(Application.StartupPath & "\data\log.txt")
+            myLogs.AppendText(log)
+            logholder.Text = log
+        Catch ex As Exception
+        End Try
+    End Sub
     'LOG HOLDER2
     Private Sub lblCon_TextChanged(sender As Object, e As EventArgs) Handles lblCon.TextChanged
 
@@ -73,7 +85,7 @@ Partial Public Class Form1
             ' The ping is started with -t, so it runs until killed. That is why ping.exe is
             ' killed on restart, on process exit and on disconnect.
             If SecondExtraTextBox.Text = "True" Then
-                Shell("cmd /c ping 203.0.113.10 -t", AppWinStyle.Hide)
+                Shell("cmd /c ping " & ConfigurationManager.AppSettings("KeepAliveHost") & " -t", AppWinStyle.Hide)
             Else
             End If
             TimerLog.Enabled = False
@@ -314,7 +326,7 @@ Partial Public Class Form1
         Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
         Shell("cmd /c" & tskres6, AppWinStyle.Hide)
 
-        Button3.Text = "Connect"
+        Button1.Text = "Connect"
         TimerLog.Enabled = False
         logholder.Text = ""
         lblCon.Text = ""

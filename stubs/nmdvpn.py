@@ -4,8 +4,8 @@
 It writes to its --log file, in CRLF lines as on Windows, the lines a connection logs, ending in
 "Initialization Sequence Completed" when the --auth-user-pass file holds a user and a password,
 and in an auth-failure exit when it does not. Then it stays up, as a tunnel does, until ended.
-Mono's argument splitting drops the single backslashes of Windows paths: data\\log.txt arrives as
-datalog.txt, and is read as data/log.txt.
+Mono's argument splitting may drop the single backslashes of Windows paths: data\\log.txt can
+arrive as datalog.txt, and is read as data/log.txt.
 """
 import os, signal, sys, time
 
@@ -17,10 +17,11 @@ def option(name, default=''):
 
 
 def windows_path(path):
+    path = path.replace('\\', '/')
     for folder in ('data', 'lib'):
         if path.startswith(folder) and not path.startswith(folder + '/') and os.path.isdir(folder):
             return os.path.join(folder, path[len(folder):])
-    return path.replace('\\', '/')
+    return path
 
 
 def log(line):

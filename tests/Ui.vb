@@ -77,4 +77,8 @@ Public Module Ui
              End Sub)
         Return text
     End Function
+    ''' <summary>Clicks a control as the user does, through its OnClick.</summary>
+    Public Sub Click(control As Control)
+        OnUi(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty}))
+    End Sub
 End Module

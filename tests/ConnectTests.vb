@@ -1,0 +1,114 @@
+Imports System.IO
+
+Public Class ConnectTests
+    Private ReadOnly main As BradeMex.Form1 = Form()
+    Private ReadOnly App As String = Application.StartupPath
+
+    Private Shared Function Running(image As String) As Boolean
+        For Each proc In Directory.GetDirectories("/proc")
+            Try
+                If File.ReadAllText(proc & "/cmdline").Split(ChrW(0)).Take(2).Any(Function(arg) Path.GetFileName(arg) = image) Then Return True
+            Catch
+            End Try
+        Next
+        Return False
+    End Function
+
+    Private Sub Connect(mode As Integer, network As Integer, Optional password As String = "demo123")
+        OnUi(Sub()
+                 main.Textbox1.Text = "demo"
+                 main.Textbox2.Text = password
+                 main.BunifuDropdown1.selectedIndex = 0
+                 main.vpnNetwork.selectedIndex = network
+                 main.BunifuDropdown2.selectedIndex = mode
+                 main.Button1.PerformClick()
+             End Sub)
+    End Sub
+
+    Private Sub Disconnect()
+        OnUi(Sub() main.Button1.PerformClick())
+        Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
+        Assert.False(OnUi(Function() main.statuspanel2.Visible OrElse main.vpnServer.Enabled = False))
+        Assert.True(WaitFor(Function() Not Running("nmdvpn.exe") AndAlso Not Running("stnlc.exe") AndAlso Not Running("x-injector.exe") AndAlso Not Running("stunnel.exe")))
+    End Sub
+
+    Private Function Notice() As String
+        Return OnUi(Function() BradeMex.My.MyProject.Forms.frm_notification.Controls(0).Text)
+    End Function
+
+    <Fact>
+    Public Sub HttpProxyModeConnectsThroughNmdvpnAndTheInjector()
+        Connect(0, 0)
+        Assert.Equal("demo" & vbCrLf & "demo123", File.ReadAllText(App & "/data/account.txt"))
+        Assert.Equal("premium-sg|proxy.mobile.example|8080".Replace("premium-sg", "sg1.premium.brademex.example").Split("|"c), File.ReadAllText(App & "/lib/xFranz.dat").Split({vbCrLf}, StringSplitOptions.None))
+        Assert.StartsWith("CONNECT", File.ReadAllText(App & "/lib/payload.dat"))
+        Assert.Equal(" 0 " & vbCrLf & " 0 ", File.ReadAllText(App & "/data/server.dat"))
+        Assert.False(OnUi(Function() main.vpnServer.Enabled))
+        Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
+        Assert.Equal("You are now connected", Notice())
+        Assert.True(Running("nmdvpn") AndAlso Running("x-injector.exe") AndAlso Running("mestart.dll"))
+        Assert.Contains("Initialization Sequence Completed", OnUi(Function() main.myLogs.Text))
+        Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub CustomPayloadSwitchWritesTheCustomProxyAndStartsCPayload()
+        Click(main.BunifuSwitch1)
+        Connect(0, 1)
+        Assert.Equal("sg1.premium.brademex.example|sg1.premium.brademex.example|443".Split("|"c), File.ReadAllText(App & "/lib/custom-proxy.dat").Split({vbCrLf}, StringSplitOptions.None))
+        Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
+        Assert.True(Running("c-payload.exe"))
+        Disconnect()
+        Click(main.BunifuSwitch1)
+    End Sub
+
+    <Fact>
+    Public Sub UdpModeFollowsTheLogAndTheLogsWindowShowsIt()
+        Connect(1, 1)
+        Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
+        Click(main.BunifuImageButton3)
+        Assert.True(WaitFor(Function() BradeMex.My.MyProject.Forms.frmLogs.vlogs.Text.Contains("--proto udp --port 110")))
+        Click(main.BunifuImageButton9)
+        Assert.False(OnUi(Function() BradeMex.My.MyProject.Forms.frmLogs.Visible))
+        Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub SslModeWritesTheStunnelConfigAndStartsStunnel()
+        Connect(2, 1)
+        Assert.Equal({"client = yes", "[openvpn]", "accept = 127.0.0.1:8080", "sni = www.direct.example:443", "connect = sg1.premium.brademex.example:344"}, File.ReadAllText(App & "/lib/stunnel.conf").Split({vbCrLf}, StringSplitOptions.None))
+        Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
+        Assert.True(Running("stunnel.exe"))
+        Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub SshModesConnectThroughStnlcAndProxifier()
+        For Each mode In {3, 4}
+            Connect(mode, 1)
+            Assert.Equal("Connected", OnUi(Function() main.Label8.Text))
+            Assert.True(WaitFor(Function() main.myLogs.Text.Contains("Authenticated.")))
+            Assert.True(WaitFor(Function() BradeMex.My.MyProject.Forms.frmLogs.vlogs.Text.Contains("Command: S")))
+            Assert.True(Running("stnlc.exe") AndAlso Running("Proxifier.exe"))
+            Assert.Equal(mode = 4, Running("stunnel.exe"))
+            Disconnect()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EmptyPasswordEndsInAuthenticationFailed()
+        Connect(1, 1, "")
+        Assert.True(WaitFor(Function() main.Button1.Text = "Connect"))
+        Assert.Equal("🙁🙁Authentication Failed", Notice())
+        Assert.False(OnUi(Function() main.statuspanel2.Visible))
+        Assert.True(OnUi(Function() main.vpnServer.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub TrayDisconnectResetsTheConnectButton()
+        Connect(1, 1)
+        OnUi(Sub() main.DisconnectToolStripMenuItem.PerformClick())
+        Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
+        Assert.True(WaitFor(Function() Not Running("nmdvpn.exe")))
+    End Sub
+End Class
