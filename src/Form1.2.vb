@@ -543,7 +543,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub killsniffer()
-
+        For Each sniffer As String In {"Wireshark.exe", "Fiddler.exe", "Charles.exe", "HTTPDebuggerUI.exe", "NetworkMiner.exe"}
+            Shell("cmd /c" & "taskkill /f /im " & sniffer, AppWinStyle.Hide)
+        Next
     End Sub
 
     ''' <summary>

@@ -168,6 +168,35 @@ Partial Public Class Form1
     End Sub
 
 
+    Private Sub tmrElapsed_Tick(sender As Object, e As EventArgs) Handles tmrElapsed.Tick
+        LabelElapsed.Text = stopwatch.Elapsed.ToString("hh\:mm\:ss")
+    End Sub
+
+    ''' <summary>
+    ''' Sent and received since TimerBandwidth took its first reading of the netstat counters.
+    ''' </summary>
+    Private Sub tmrSR_Tick(sender As Object, e As EventArgs) Handles tmrSR.Tick
+        LabelSent.Text = roundBytes(ULoad - TotalSent)
+        LabelRecieve.Text = roundBytes(DLoad - TotalRcve)
+    End Sub
+
+    ''' <summary>
+    ''' The rates of the first interface that is up and not the loopback (else the first one), from
+    ''' its IPv4 statistics a second apart.
+    ''' </summary>
+    Private Sub BandwidthUpdateTimer_Tick(sender As Object, e As EventArgs) Handles BandwidthUpdateTimer.Tick
+        If Not InitNicStats Then
+            Adapters = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+            CurrentNetworkInterface = If(Adapters.FirstOrDefault(Function(nic) nic.OperationalStatus = System.Net.NetworkInformation.OperationalStatus.Up AndAlso nic.NetworkInterfaceType <> System.Net.NetworkInformation.NetworkInterfaceType.Loopback), Adapters(0))
+            NicStat = CurrentNetworkInterface.GetIPv4Statistics()
+            InitNicStats = True
+        End If
+        Dim LastNicStat As System.Net.NetworkInformation.IPv4InterfaceStatistics = NicStat
+        NicStat = CurrentNetworkInterface.GetIPv4Statistics()
+        LabelUpload1.Text = roundBytes(NicStat.BytesSent - LastNicStat.BytesSent) & "/s"
+        LabelDownload1.Text = roundBytes(NicStat.BytesReceived - LastNicStat.BytesReceived) & "/s"
+    End Sub
+
     Private Sub BunifuDropdown2_onItemSelected(sender As Object, e As EventArgs) Handles BunifuDropdown2.onItemSelected
 
     End Sub

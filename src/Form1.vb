@@ -80,6 +80,8 @@ Partial Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         formlogs = frmLogs
         jsonreader.Text = IO.File.ReadAllText(Application.StartupPath & "\data\config.json")
+        Xmove = 5
+        DrawGuidelines(picgraph)
         intro.Start()
     End Sub
 
