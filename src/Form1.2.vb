@@ -251,7 +251,7 @@ Partial Public Class Form1
         Dim reader As System.IO.StreamReader
         Try
             ' The body of the response is stored as the online version text in updateholder.
-            Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create("https://updates.example/raw/version"), System.Net.HttpWebRequest)
+            Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(ConfigurationManager.AppSettings("UpdateService")), System.Net.HttpWebRequest)
 
             resp = DirectCast(req.GetResponse(), System.Net.HttpWebResponse)
 
@@ -277,6 +277,24 @@ Partial Public Class Form1
 
         Else
 
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The online version file has the "Version" form of the server config; its name goes to onver.
+    ''' </summary>
+    Private Sub updateholder_TextChanged(sender As Object, e As EventArgs) Handles updateholder.TextChanged
+        Try
+            For Each item As JObject In JObject.Parse(updateholder.Text)("Version")
+                onver.Text = item("Name")
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub onver_TextChanged(sender As Object, e As EventArgs) Handles onver.TextChanged
+        If onver.Text <> offver.Text Then
+            MsgBox("A newer version is out: BradeMex Main v" & onver.Text, vbInformation, "BradeMex Main")
         End If
     End Sub
 

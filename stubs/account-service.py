@@ -1,8 +1,9 @@
 #!/usr/bin/env python3
-"""Stand-in for the provider's account service, which can't be had here.
+"""Stand-in for the provider's account service and update server, which can't be had here.
 
 POST /account with the form fields user and pass answers, as plain text, from accounts.txt beside
 this file: whether the account is active until its date, expired, unknown, or the password is wrong.
+GET /version serves version.json beside this file, the online version that the update check reads.
 Usage: account-service.py [port]   (default 8711, on 127.0.0.1)
 """
 import datetime, os, sys, urllib.parse
@@ -26,6 +27,12 @@ def answer(user, password):
 
 
 class Handler(BaseHTTPRequestHandler):
+    def do_GET(self):
+        if self.path != '/version':
+            return self.send_error(404)
+        with open(os.path.join(HERE, 'version.json')) as version:
+            self.reply(version.read())
+
     def do_POST(self):
         if self.path != '/account':
             return self.send_error(404)

@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Collections.Generic
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -56,16 +57,15 @@ Public Module Ui
         Return True
     End Function
 
-    ''' <summary>Runs work on the UI thread, closes the message box it shows, and returns its text.</summary>
+    ''' <summary>Runs work on the UI thread, closes the message boxes it shows, and returns their texts.</summary>
     Public Function MessageOf(work As Action) As String
-        Dim text As String = Nothing
+        Dim texts As New List(Of String)
         OnUi(Sub()
                  Dim watcher As New System.Windows.Forms.Timer With {.Interval = 100}
                  AddHandler watcher.Tick, Sub()
                                               For Each open As Form In Application.OpenForms
                                                   If open.GetType().Name = "MessageBoxForm" Then
-                                                      text = CStr(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open))
-                                                      watcher.Stop()
+                                                      texts.Add(CStr(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
                                                       open.Close()
                                                       Exit For
                                                   End If
@@ -75,8 +75,9 @@ Public Module Ui
                  work()
                  watcher.Stop()
              End Sub)
-        Return text
+        Return String.Join(" | ", texts)
     End Function
+
     ''' <summary>Clicks a control as the user does, through its OnClick.</summary>
     Public Sub Click(control As Control)
         OnUi(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty}))
