@@ -4,16 +4,6 @@ Public Class ConnectTests
     Private ReadOnly main As BradeMex.Form1 = Form()
     Private ReadOnly App As String = Application.StartupPath
 
-    Private Shared Function Running(image As String) As Boolean
-        For Each proc In Directory.GetDirectories("/proc")
-            Try
-                If File.ReadAllText(proc & "/cmdline").Split(ChrW(0)).Take(2).Any(Function(arg) Path.GetFileName(arg) = image) Then Return True
-            Catch
-            End Try
-        Next
-        Return False
-    End Function
-
     Private Sub Connect(mode As Integer, network As Integer, Optional password As String = "demo123")
         OnUi(Sub()
                  main.Textbox1.Text = "demo"
@@ -29,7 +19,7 @@ Public Class ConnectTests
         OnUi(Sub() main.Button1.PerformClick())
         Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
         Assert.False(OnUi(Function() main.statuspanel2.Visible OrElse main.vpnServer.Enabled = False))
-        Assert.True(WaitFor(Function() Not Running("nmdvpn.exe") AndAlso Not Running("stnlc.exe") AndAlso Not Running("x-injector.exe") AndAlso Not Running("stunnel.exe")))
+        Settle()
     End Sub
 
     Private Function Notice() As String
@@ -102,6 +92,7 @@ Public Class ConnectTests
         Assert.Equal("🙁🙁Authentication Failed", Notice())
         Assert.False(OnUi(Function() main.statuspanel2.Visible))
         Assert.True(OnUi(Function() main.vpnServer.Enabled))
+        Settle()
     End Sub
 
     <Fact>
@@ -109,6 +100,6 @@ Public Class ConnectTests
         Connect(1, 1)
         OnUi(Sub() main.DisconnectToolStripMenuItem.PerformClick())
         Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
-        Assert.True(WaitFor(Function() Not Running("nmdvpn.exe")))
+        Settle()
     End Sub
 End Class

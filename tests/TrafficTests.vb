@@ -41,5 +41,6 @@ Public Class TrafficTests
         Assert.True(WaitFor(Function() main.LabelSent.Text <> "0 Bytes" AndAlso main.LabelRecieve.Text <> "0 Bytes"))
         OnUi(Sub() main.Button1.PerformClick())
         Assert.Equal({"00:00:00", "0 Bytes", "0 Bytes"}, OnUi(Function() {main.LabelElapsed.Text, main.LabelSent.Text, main.LabelRecieve.Text}))
+        Settle()
     End Sub
 End Class

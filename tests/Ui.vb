@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Collections.Generic
+Imports System.Linq
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -26,19 +27,38 @@ Public Module Ui
         Process.Start("sh", Stubs & "/layout.sh " & Application.StartupPath).WaitForExit()
         Service = Process.Start("python3", Stubs & "/account-service.py 8712")
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Service.Kill()
+        Do Until Answers()
+            Thread.Sleep(100)
+        Loop
         Dim started As Form1 = Nothing
-        Dim thread As New Thread(Sub()
-                                     started = BradeMex.My.MyProject.Forms.Form1
-                                     BradeMex.Program.Main()
+        Dim failure As Exception = Nothing
+        Dim pump As New Thread(Sub()
+                                     Try
+                                         started = BradeMex.My.MyProject.Forms.Form1
+                                         BradeMex.Program.Main()
+                                     Catch ex As Exception
+                                         failure = ex
+                                     End Try
                                  End Sub)
-        thread.IsBackground = True
-        thread.Start()
+        pump.IsBackground = True
+        pump.Start()
         Do Until started IsNot Nothing AndAlso started.IsHandleCreated
+            If failure IsNot Nothing Then Throw failure
             Thread.Sleep(100)
         Loop
         Main = started
         Thread.Sleep(1000)
     End Sub
+
+    Private Function Answers() As Boolean
+        Try
+            Using client As New Net.Sockets.TcpClient("127.0.0.1", 8712)
+                Return True
+            End Using
+        Catch
+            Return False
+        End Try
+    End Function
 
     Public Function OnUi(Of T)(work As Func(Of T)) As T
         Return CType(Form().Invoke(work), T)
@@ -81,5 +101,23 @@ Public Module Ui
     ''' <summary>Clicks a control as the user does, through its OnClick.</summary>
     Public Sub Click(control As Control)
         OnUi(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty}))
+    End Sub
+
+    Public Function Running(image As String) As Boolean
+        For Each proc In IO.Directory.GetDirectories("/proc")
+            Try
+                If IO.File.ReadAllText(proc & "/cmdline").Split(ChrW(0)).Take(2).Any(Function(arg) IO.Path.GetFileName(arg) = image) Then Return True
+            Catch
+            End Try
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Waits until the programs a connection started and the kill commands that end them are gone,
+    ''' so that a late taskkill can't end the next test's programs.
+    ''' </summary>
+    Public Sub Settle()
+        Assert.True(WaitFor(Function() Not {"cmd", "taskkill", "ping", "nmdvpn", "nmdvpn.exe", "stnlc.exe", "x-injector.exe", "c-payload.exe", "mestart.dll", "stunnel.exe", "Proxifier.exe"}.Any(AddressOf Running)))
     End Sub
 End Module
