@@ -205,11 +205,11 @@ Partial Public Class Form1
         Me.cp1.Size = New System.Drawing.Size(18, 18)
         Me.Label10.Location = New System.Drawing.Point(76, 300)
         Me.Label10.Text = "Custom payload"
-        Me.BunifuSwitch2.Location = New System.Drawing.Point(180, 296)
+        Me.BunifuSwitch2.Location = New System.Drawing.Point(174, 296)
         Me.BunifuSwitch2.Size = New System.Drawing.Size(40, 22)
-        Me.cp3.Location = New System.Drawing.Point(226, 298)
+        Me.cp3.Location = New System.Drawing.Point(218, 298)
         Me.cp3.Size = New System.Drawing.Size(18, 18)
-        Me.Label14.Location = New System.Drawing.Point(246, 300)
+        Me.Label14.Location = New System.Drawing.Point(236, 300)
         Me.Label14.Text = "Reconnect"
         '
         'Auto-reconnect countdown

@@ -17,7 +17,7 @@ Public Class frmSettings
     Public Sub New()
         Me.Text = "Settings"
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
+        Me.StartPosition = FormStartPosition.CenterScreen
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ClientSize = New Size(295, 168)
