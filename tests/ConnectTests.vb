@@ -30,7 +30,7 @@ Public Class ConnectTests
     Public Sub HttpProxyModeConnectsThroughNmdvpnAndTheInjector()
         Connect(0, 0)
         Assert.Equal("demo" & vbCrLf & "demo123", File.ReadAllText(App & "/data/account.txt"))
-        Assert.Equal("premium-sg|proxy.mobile.example|8080".Replace("premium-sg", "sg1.premium.brademex.example").Split("|"c), File.ReadAllText(App & "/lib/xFranz.dat").Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Equal({"sg1.premium.brademex.example", "proxy.mobile.example", "8080"}, File.ReadAllText(App & "/lib/xFranz.dat").Split({vbCrLf}, StringSplitOptions.None))
         Assert.StartsWith("CONNECT", File.ReadAllText(App & "/lib/payload.dat"))
         Assert.Equal(" 0 " & vbCrLf & " 0 ", File.ReadAllText(App & "/data/server.dat"))
         Assert.False(OnUi(Function() main.vpnServer.Enabled))
