@@ -203,6 +203,7 @@ Partial Public Class Form1
             Shell("cmd /c" & tskres5, AppWinStyle.Hide)
             Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
             Shell("cmd /c" & tskres6, AppWinStyle.Hide)
+            NotifyIcon1.Dispose()
             Me.Close()
             Application.Exit()
 
@@ -319,6 +320,7 @@ Partial Public Class Form1
         Shell("cmd /c" & tskres5, AppWinStyle.Hide)
         Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
         Shell("cmd /c" & tskres6, AppWinStyle.Hide)
+        NotifyIcon1.Dispose()
         Me.Close()
         Application.Exit()
         myLogs.Text = ""

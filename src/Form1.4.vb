@@ -528,6 +528,7 @@ Partial Public Class Form1
                 NotifyIcon1.ShowBalloonTip(2000)
                 tmrElapsed.Start()
                 stopwatch.Start()
+                Me.Label8.Text = "Connected"
                 frm_notification.Show()
                 frm_notification.lbl(Color.Orange, "Connecting.")
                 frm_notification.Show()

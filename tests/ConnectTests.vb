@@ -74,7 +74,8 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub SshModesConnectThroughStnlcAndProxifier()
-        For Each mode In {3, 4}
+        For Each mode In {4, 3}
+            OnUi(Sub() main.Label8.Text = "Connecting")
             Connect(mode, 1)
             Assert.Equal("Connected", OnUi(Function() main.Label8.Text))
             Assert.True(WaitFor(Function() main.myLogs.Text.Contains("Authenticated.")))
