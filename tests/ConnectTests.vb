@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports System.IO
 
 Public Class ConnectTests
@@ -80,7 +81,7 @@ Public Class ConnectTests
             Assert.Equal("Connected", OnUi(Function() main.Label8.Text))
             Assert.True(WaitFor(Function() main.myLogs.Text.Contains("Authenticated.")))
             Assert.True(WaitFor(Function() BradeMex.My.MyProject.Forms.frmLogs.vlogs.Text.Contains("Command: S")))
-            Assert.True(Running("stnlc.exe") AndAlso Running("Proxifier.exe"))
+            Assert.True(WaitFor(Function() Running("stnlc.exe") AndAlso Running("Proxifier.exe")))
             Assert.Equal(mode = 4, Running("stunnel.exe"))
             Disconnect()
         Next
@@ -99,8 +100,83 @@ Public Class ConnectTests
     <Fact>
     Public Sub TrayDisconnectResetsTheConnectButton()
         Connect(1, 1)
+        Assert.True(WaitFor(Function() Running("nmdvpn.exe")))
         OnUi(Sub() main.DisconnectToolStripMenuItem.PerformClick())
         Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
         Settle()
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreShownSavedAndUsedForTheCustomProxyAndTheKeepAlivePing()
+        Dim shown As String = Nothing
+        OnUi(Sub()
+                 main.TextBox3.Text = "old.example"
+                 main.TextBox4.Text = "81"
+                 Dim settings = BradeMex.My.MyProject.Forms.frmSettings
+                 Dim fill As New System.Windows.Forms.Timer With {.Interval = 100}
+                 AddHandler fill.Tick, Sub()
+                                           If Not settings.Visible Then Return
+                                           fill.Stop()
+                                           Dim boxes = settings.Controls
+                                           shown = String.Join("|", CType(boxes(0), CheckBox).Checked, boxes(2).Text, boxes(4).Text, CType(boxes(5), CheckBox).Checked)
+                                           CType(boxes(0), CheckBox).Checked = False
+                                           boxes(2).Text = "proxy.custom.example"
+                                           boxes(4).Text = "3128"
+                                           CType(boxes(5), CheckBox).Checked = True
+                                           CType(boxes(6), Button).PerformClick()
+                                       End Sub
+                 fill.Start()
+                 Click(main.BunifuImageButton5)
+             End Sub)
+        Assert.Equal("True|old.example|81|False", shown)
+        Assert.Equal({"False", "proxy.custom.example", "3128", "True"}, OnUi(Function() {main.TextBox5.Text, main.TextBox3.Text, main.TextBox4.Text, main.SecondExtraTextBox.Text}))
+        Click(main.BunifuSwitch1)
+        Connect(0, 1)
+        Assert.Equal({"sg1.premium.brademex.example", "proxy.custom.example", "3128"}, File.ReadAllText(App & "/lib/custom-proxy.dat").Split({vbCrLf}, StringSplitOptions.None))
+        ' The keep-alive ping runs with the KeepAliveHost setting (127.0.0.1 in tests/App.config) as its argument.
+        Assert.True(WaitFor(Function() Running("ping") AndAlso Running("127.0.0.1")))
+        Disconnect()
+        Click(main.BunifuSwitch1)
+        OnUi(Sub()
+                 main.TextBox5.Text = "True"
+                 main.SecondExtraTextBox.Text = "False"
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReconnectCountdownDisconnectsConnectsAgainAndStops()
+        Dim labels As New List(Of String), buttons As New List(Of String)
+        OnUi(Sub()
+                 AddHandler main.Label13.TextChanged, Sub() labels.Add(main.Label13.Text)
+                 AddHandler main.Button1.TextChanged, Sub() buttons.Add(main.Button1.Text)
+             End Sub)
+        Connect(3, 1)
+        buttons.Clear()
+        OnUi(Sub() main.BunifuSwitch2.Value = True)
+        Click(main.ButtonBlue2)
+        Assert.True(WaitFor(Function() labels.Count >= 4))
+        Assert.Equal({"0", "Time", "55", "54"}, labels.Take(4))
+        Assert.Equal({"Connect", "Disconnect"}, buttons.Take(2))
+        Click(main.ButtonBlue3)
+        Dim held As String = OnUi(Function() main.Label13.Text)
+        Threading.Thread.Sleep(2500)
+        Assert.Equal(held, OnUi(Function() main.Label13.Text))
+        OnUi(Sub() main.BunifuSwitch2.Value = False)
+        Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub SslPortGoesToXFranzAndQuitIsRefusedWhileConnected()
+        OnUi(Sub() main.BunifuDropdown3.selectedIndex = 2)
+        Connect(3, 0)
+        Assert.Equal("sg1.premium.brademex.example:441", File.ReadAllLines(App & "/lib/xFranz.dat")(0))
+        Click(main.BunifuImageButton1)
+        Assert.Equal("Disconnect first before quitting.", Notice())
+        Assert.True(OnUi(Function() main.Visible))
+        Disconnect()
+        OnUi(Sub()
+                 main.BunifuDropdown3.selectedIndex = 0
+                 main.sportholder.Text = ""
+             End Sub)
     End Sub
 End Class

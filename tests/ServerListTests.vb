@@ -22,4 +22,12 @@ Public Class ServerListTests
         Assert.Equal({"proxy.mobile.example", "8080"}, OnUi(Function() {main.proxyholder.Text, main.portholder.Text}))
         Assert.Contains("CONNECT", OnUi(Function() main.payloadholder.Text))
     End Sub
+
+    <Fact>
+    Public Sub BrokenServerConfigIsReported()
+        Dim main = Form()
+        Dim config As String = OnUi(Function() main.jsonreader.Text)
+        Assert.Equal("Invalid Json File", MessageOf(Sub() main.jsonreader.Text = "{ ""Premium"": "))
+        Assert.Equal("", MessageOf(Sub() main.jsonreader.Text = config))
+    End Sub
 End Class

@@ -7,6 +7,25 @@ Public Class StartTests
         Assert.Equal(5, OnUi(Function() main.BunifuDropdown2.Items.Count))
         Assert.True(OnUi(Function() main.Textbox1.Visible AndAlso main.vpnServer.Visible AndAlso main.menupanel.Visible))
     End Sub
+
+    <Fact>
+    Public Sub ShowPasswordUnmasksUntilTheNextEdit()
+        Dim main = Form()
+        Click(main.ChromeCheckbox1)
+        Assert.False(OnUi(Function() main.Textbox2.isPassword))
+        OnUi(Sub() main.Textbox2.Text = "typed")
+        Assert.True(OnUi(Function() main.Textbox2.isPassword))
+        Click(main.ChromeCheckbox1)
+    End Sub
+
+    <Fact>
+    Public Sub SnifferIsEndedWithinTimer2sInterval()
+        Form()
+        Dim sniffer As String = IO.Path.Combine(IO.Path.GetTempPath(), "Wireshark.exe")
+        IO.File.Copy("/bin/sleep", sniffer, True)
+        Dim running As Process = Process.Start(sniffer, "60")
+        Assert.True(running.WaitForExit(7000))
+    End Sub
 End Class
 
 Public Class AccountTests

@@ -25,11 +25,8 @@ Public Module Ui
         Environment.CurrentDirectory = Application.StartupPath
         Environment.SetEnvironmentVariable("PATH", Stubs & "/path:" & Environment.GetEnvironmentVariable("PATH"))
         Process.Start("sh", Stubs & "/layout.sh " & Application.StartupPath).WaitForExit()
-        Service = Process.Start("python3", Stubs & "/account-service.py 8712")
+        StartService()
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Service.Kill()
-        Do Until Answers()
-            Thread.Sleep(100)
-        Loop
         Dim started As Form1 = Nothing
         Dim failure As Exception = Nothing
         Dim pump As New Thread(Sub()
@@ -48,6 +45,19 @@ Public Module Ui
         Loop
         Main = started
         Thread.Sleep(1000)
+    End Sub
+
+    ''' <summary>Starts the account and update service stand-in on 127.0.0.1:8712 and waits until it answers.</summary>
+    Public Sub StartService()
+        Service = Process.Start("python3", Stubs & "/account-service.py 8712")
+        Do Until Answers()
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    Public Sub StopService()
+        Service.Kill()
+        Service.WaitForExit()
     End Sub
 
     Private Function Answers() As Boolean

@@ -16,4 +16,20 @@ Public Class UpdateTests
         Assert.Equal("Checking updates, please wait. | A newer version is out: BradeMex Main v1.0", MessageOf(Sub() Click(main.BunifuImageButton4)))
         OnUi(Sub() main.offver.Text = "1.0")
     End Sub
+
+    <Fact>
+    Public Sub NoServiceAnsweringAsksToCheckTheConnection()
+        StopService()
+        Try
+            OnUi(Sub() main.onver.Text = main.offver.Text)
+            Assert.Equal("Checking updates, please wait. | Please check your internet connection. | No Updates Available", MessageOf(Sub() Click(main.BunifuImageButton6)))
+            Assert.Equal("Please check your internet connection.", MessageOf(Sub()
+                                                                               main.Textbox1.Text = "demo"
+                                                                               main.Textbox2.Text = "demo123"
+                                                                               main.BunifuFlatButton1.PerformClick()
+                                                                           End Sub))
+        Finally
+            StartService()
+        End Try
+    End Sub
 End Class
