@@ -23,8 +23,8 @@ Public Class StartTests
         Form()
         Dim sniffer As String = IO.Path.Combine(IO.Path.GetTempPath(), "Wireshark.exe")
         IO.File.Copy("/bin/sleep", sniffer, True)
-        Dim running As Process = Process.Start(sniffer, "60")
-        Assert.True(running.WaitForExit(7000))
+        Dim wireshark As Process = Process.Start(sniffer, "60")
+        Assert.True(wireshark.WaitForExit(7000))
     End Sub
 End Class
 
