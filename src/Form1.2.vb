@@ -61,7 +61,7 @@ Partial Public Class Form1
 
         End If
 
-        If lblCon.Text = "Connection Established'" & Chr(13) & Chr(10) Or lblCon.Text = "connection established'" & Chr(13) & Chr(10) Or lblCon.Text = "Connection established'" & Chr(13) & Chr(10) Or lblCon.Text = "eturned: 'HTTP/1.1 200 OK'" & Chr(13) & Chr(10) Or lblCon.Text = "eturned: 'HTTP/1.0 200 OK'" & Chr(13) & Chr(10) Then
+        If lblCon.Text = "00 Connection Established'" & Chr(13) & Chr(10) Or lblCon.Text = "00 connection established'" & Chr(13) & Chr(10) Or lblCon.Text = "00 Connection established'" & Chr(13) & Chr(10) Or lblCon.Text = "eturned: 'HTTP/1.1 200 OK'" & Chr(13) & Chr(10) Or lblCon.Text = "eturned: 'HTTP/1.0 200 OK'" & Chr(13) & Chr(10) Then
             Label8.Text = "Tcp connection established."
 
         End If
@@ -73,7 +73,7 @@ Partial Public Class Form1
             Label8.Text = "Verify ok"
 
         End If
-        If lblCon.Text = "tiated with 127.0.0.1:" & Chr(13) & Chr(10) Then
+        If lblCon.Text = "tiated with 127.0.0.1:8080" & Chr(13) & Chr(10) Then
             Label8.Text = "Please wait..."
 
         End If
@@ -345,6 +345,8 @@ Partial Public Class Form1
         Shell("cmd /c" & tskres5, AppWinStyle.Hide)
         Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
         Shell("cmd /c" & tskres6, AppWinStyle.Hide)
+        Dim tskres7 As String = "taskkill /f /im stunnel.exe"
+        Shell("cmd /c" & tskres7, AppWinStyle.Hide)
 
         Button1.Text = "Connect"
         TimerLog.Enabled = False
@@ -363,6 +365,9 @@ Partial Public Class Form1
 
         statuspanel2.Visible = False
         myLogs.Text = ""
+        picgraph.Visible = False
+        PictureBox1.Visible = True
+        OpenButtons()
 
     End Sub
 

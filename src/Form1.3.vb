@@ -93,6 +93,7 @@ Partial Public Class Form1
         For f As Integer = 0 To 400 Step 15
             g.DrawLine(Pens.Black, 0, f, PicBox.Width, f)
         Next
+        g.Dispose()
         PicBox.Image = bmp 'Draws the graph to the picturebox
 
     End Sub
@@ -151,7 +152,8 @@ Partial Public Class Form1
 
             End If
             ' Writing this text raises TextBox10_TextChanged, which draws the next graph segment.
-            ' If the text is the same as last tick, no event fires and the graph does not move.
+            ' If the text is the same as last tick, no event fires, so the segment is drawn here.
+            If TextBox10.Text = CStr((DLoad - LastDLoad) / 1024) Then DrawGuidelinesAndChart(Me.picgraph)
             TextBox10.Text = ((DLoad - LastDLoad) / 1024)
 
         Else
@@ -260,7 +262,9 @@ Partial Public Class Form1
         g.DrawLine(Pens.Blue, PicBox.Width - 2 - Xmove, -OldValue, PicBox.Width - 2, -NewValue)  'This draws the line from our last value to the current value
         ' The next segment starts where this one ended.
         OldValue = NewValue 'Sets oldvalue ready to be used next time
+        Dim OldImage As Image = PicBox.Image
         PicBox.Image = bmp 'Sets the new image
+        OldImage.Dispose()
         g.Dispose() 'Clears up the resources
 
 

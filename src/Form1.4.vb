@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Async Sub Button1_Click_1() Handles Button1.Click
-        If Textbox1.Text = "" And Textbox2.Text = "" Then
+        If Textbox1.Text = "" Or Textbox2.Text = "" Then
             MsgBox("Please input your Account information", MsgBoxStyle.Critical)
             Return
         End If
@@ -415,6 +415,7 @@ Partial Public Class Form1
                 BitviseStartInfo.FileName = "bin/stnlc.exe"
                 Bitvise.StartInfo = BitviseStartInfo
                 AddHandler Bitvise.OutputDataReceived, AddressOf OutputHandler
+                Dim Authenticated As Task(Of Boolean) = SshAuthenticated(Bitvise)
                 Bitvise.Start()
                 Bitvise.BeginOutputReadLine()
                 Bitvise.StandardInput.WriteLine("S")
@@ -424,6 +425,9 @@ Partial Public Class Form1
                 TimerLog.Enabled = False
                 frm_notification.Show()
                 frm_notification.lbl(Color.Orange, "Connecting.")
+                Me.Label8.Text = "Connecting"
+                Button1.Text = "Disconnect"
+                If Not Await Authenticated Then Return
                 frm_notification.Show()
                 frm_notification.lbl(Color.Green, "You Are now Connected.")
                 Focus()
@@ -432,7 +436,6 @@ Partial Public Class Form1
                 Me.Label8.Text = "Connected"
                 picgraph.Visible = True
                 PictureBox1.Visible = False
-                Button1.Text = "Disconnect"
                 tmrSR.Start()
             Else
                 Dim KillNmdvpnBitviseCommand = "taskkill /f /im nmdvpn.exe"
@@ -515,6 +518,7 @@ Partial Public Class Form1
                 TunnelStartInfo.FileName = "bin/stnlc.exe"
                 Bitvise.StartInfo = TunnelStartInfo
                 AddHandler Bitvise.OutputDataReceived, AddressOf OutputHandler
+                Dim Authenticated As Task(Of Boolean) = SshAuthenticated(Bitvise)
                 Bitvise.Start()
                 Bitvise.BeginOutputReadLine()
                 Bitvise.StandardInput.WriteLine("S")
@@ -523,6 +527,9 @@ Partial Public Class Form1
                 Shell(Application.StartupPath + "\Proxifier\Proxifier.exe", vbHide)
 
                 TimerLog.Enabled = False
+                Me.Label8.Text = "Connecting"
+                Button1.Text = "Disconnect"
+                If Not Await Authenticated Then Return
                 NotifyIcon1.Visible = True
                 NotifyIcon1.BalloonTipText = "You're now Connected."
                 NotifyIcon1.ShowBalloonTip(2000)
@@ -536,7 +543,6 @@ Partial Public Class Form1
                 Focus()
                 picgraph.Visible = True
                 PictureBox1.Visible = False
-                Button1.Text = "Disconnect"
                 tmrSR.Start()
             Else
                 Dim KillNmdvpnTunnelCommand = "taskkill /f /im nmdvpn.exe"

@@ -119,11 +119,28 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Follows the output of stnlc, started as ssh: True once it says it has authenticated. When its
+    ''' output ends first, as it does when stnlc exits, False; and unless a disconnect or a new connect
+    ''' ended it, the connection is stopped as the tray's Disconnect stops it and the failure is shown.
+    ''' </summary>
+    Private Async Function SshAuthenticated(ssh As Process) As Task(Of Boolean)
+        Dim answer As New TaskCompletionSource(Of Boolean)
+        AddHandler ssh.OutputDataReceived, Sub(source, line) If line.Data Is Nothing OrElse line.Data.StartsWith("Authenticated") Then answer.TrySetResult(line.Data IsNot Nothing)
+        If Await answer.Task Then Return True
+        If ssh Is Bitvise AndAlso Button1.Text = "Disconnect" Then
+            DisconnectToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+            frm_notification.Show()
+            frm_notification.lbl(Color.Red, "🙁🙁Authentication Failed")
+        End If
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Asks the provider's account service about the account in Textbox1 and Textbox2, and shows
     ''' its answer.
     ''' </summary>
     Public Sub CheckAcc()
-        If Textbox1.Text = "" And Textbox2.Text = "" Then
+        If Textbox1.Text = "" Or Textbox2.Text = "" Then
             MsgBox("Please input your Account information", MsgBoxStyle.Critical)
             Return
         End If

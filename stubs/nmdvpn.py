@@ -2,12 +2,13 @@
 """Stand-in for nmdvpn, the OpenVPN client that BradeMex starts as bin\\nmdvpn and bin\\nmdvpn.exe.
 
 It writes to its --log file, in CRLF lines as on Windows, the lines a connection logs, ending in
-"Initialization Sequence Completed" when the --auth-user-pass file holds a user and a password,
-and in an auth-failure exit when it does not. Then it stays up, as a tunnel does, until ended.
+"Initialization Sequence Completed" when the --auth-user-pass file holds a user and password that
+accounts.txt beside it lists as active, as the VPN server would check them, and in an auth-failure
+exit when it does not. Then it stays up, as a tunnel does, until ended.
 Mono's argument splitting may drop the single backslashes of Windows paths: data\\log.txt can
 arrive as datalog.txt, and is read as data/log.txt.
 """
-import os, signal, sys, time
+import datetime, os, signal, sys, time
 
 args = sys.argv[1:]
 
@@ -40,7 +41,8 @@ log('OpenVPN stand-in started with ' + ' '.join(args))
 log('Attempting to establish TCP connection with [AF_INET]%s [nonblock]' % remote)
 log('TCP connection established with [AF_INET]%s' % remote)
 log('WARNING: this configuration may cache passwords in memory -- use the auth-nocache option to prevent this')
-if len(user_and_password) < 2 or not all(user_and_password[:2]):
+accounts = [line.split() for line in open(os.path.join(os.path.dirname(os.path.abspath(__file__)), 'accounts.txt'))]
+if not any(a[:2] == user_and_password[:2] and a[2] >= str(datetime.date.today()) for a in accounts):
     log('AUTH: Received control message: AUTH_FAILED')
     log('SIGTERM[soft,auth-failure] received, process exiting')
     sys.exit(1)

@@ -78,7 +78,7 @@ Public Class ConnectTests
         For Each mode In {4, 3}
             OnUi(Sub() main.Label8.Text = "Connecting")
             Connect(mode, 1)
-            Assert.Equal("Connected", OnUi(Function() main.Label8.Text))
+            Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
             Assert.True(WaitFor(Function() main.myLogs.Text.Contains("Authenticated.")))
             Assert.True(WaitFor(Function() BradeMex.My.MyProject.Forms.frmLogs.vlogs.Text.Contains("Command: S")))
             Assert.True(WaitFor(Function() Running("stnlc.exe") AndAlso Running("Proxifier.exe")))
@@ -88,21 +88,25 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
-    Public Sub EmptyPasswordEndsInAuthenticationFailed()
-        Connect(1, 1, "")
-        Assert.True(WaitFor(Function() main.Button1.Text = "Connect"))
-        Assert.Equal("🙁🙁Authentication Failed", Notice())
-        Assert.False(OnUi(Function() main.statuspanel2.Visible))
-        Assert.True(OnUi(Function() main.vpnServer.Enabled))
-        Settle()
+    Public Sub WrongPasswordEndsInAuthenticationFailed()
+        For Each mode In {1, 3, 4}
+            Connect(mode, 1, "wrong")
+            Assert.NotEqual("Connected", OnUi(Function() main.Label8.Text))
+            Assert.True(WaitFor(Function() main.Button1.Text = "Connect"))
+            Assert.Equal("🙁🙁Authentication Failed", Notice())
+            Assert.False(OnUi(Function() main.statuspanel2.Visible OrElse main.LabelElapsed.Text <> "00:00:00"))
+            Assert.True(OnUi(Function() main.vpnServer.Enabled))
+            Settle()
+        Next
     End Sub
 
     <Fact>
     Public Sub TrayDisconnectResetsTheConnectButton()
-        Connect(1, 1)
-        Assert.True(WaitFor(Function() Running("nmdvpn.exe")))
+        Connect(2, 1)
+        Assert.True(WaitFor(Function() Running("nmdvpn.exe") AndAlso Running("stunnel.exe")))
         OnUi(Sub() main.DisconnectToolStripMenuItem.PerformClick())
         Assert.Equal("Connect", OnUi(Function() main.Button1.Text))
+        Assert.True(OnUi(Function() main.vpnServer.Enabled AndAlso Not main.picgraph.Visible))
         Settle()
     End Sub
 
