@@ -26,6 +26,7 @@ Public Module Ui
         Environment.SetEnvironmentVariable("PATH", Stubs & "/path:" & Environment.GetEnvironmentVariable("PATH"))
         Process.Start("sh", Stubs & "/layout.sh " & Application.StartupPath).WaitForExit()
         StartService()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Service.Kill()
         Dim started As Form1 = Nothing
         Dim failure As Exception = Nothing
         Dim pump As New Thread(Sub()
@@ -46,7 +47,6 @@ Public Module Ui
         ' Ends the form's message loop before the test domain unloads, which otherwise may wait for
         ' the UI thread in X11's poll for ever.
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
-                                                             Service.Kill()
                                                              Main.Invoke(New MethodInvoker(AddressOf Application.ExitThread))
                                                              pump.Join()
                                                          End Sub
