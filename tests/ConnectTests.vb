@@ -174,6 +174,7 @@ Public Class ConnectTests
         OnUi(Sub() main.BunifuDropdown3.selectedIndex = 2)
         Connect(3, 0)
         Assert.Equal("sg1.premium.brademex.example:441", File.ReadAllLines(App & "/lib/xFranz.dat")(0))
+        Assert.True(WaitFor(Function() main.Label8.Text = "Connected"))
         Click(main.BunifuImageButton1)
         Assert.Equal("Disconnect first before quitting.", Notice())
         Assert.True(OnUi(Function() main.Visible))
