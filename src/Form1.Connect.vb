@@ -170,23 +170,15 @@ Partial Public Class Form1
                 tmrSR.Enabled = True
 
             Else
-                Dim KillNmdvpnCommand = "taskkill /f /im nmdvpn.exe"
-                Shell("cmd /c" & KillNmdvpnCommand, vbHide)
-                Dim KillInjectorCommand = "taskkill /f /im x-injector.exe"
-                Shell("cmd /c" & KillInjectorCommand, vbHide)
-                Dim KillPayloadCommand = "taskkill /f /im c-payload.exe"
-                Shell("cmd /c" & KillPayloadCommand, vbHide)
-                Dim KillMestartCommand = "taskkill /f /im mestart.dll"
-                Shell("cmd /c" & KillMestartCommand, vbHide)
-                Dim KillPingCommand = "taskkill /f /im ping.exe"
-                Shell("cmd /c" & KillPingCommand, vbHide)
-                Dim KillStnlcCommand = "taskkill /f /im stnlc.exe"
-                Shell("cmd /c" & KillStnlcCommand, vbHide)
-                Dim KillProxifierCommand = "taskkill /f /im Proxifier.exe"
-                Shell("cmd /c" & KillProxifierCommand, vbHide)
+                Shell("cmd /c taskkill /f /im nmdvpn.exe", vbHide)
+                Shell("cmd /c taskkill /f /im x-injector.exe", vbHide)
+                Shell("cmd /c taskkill /f /im c-payload.exe", vbHide)
+                Shell("cmd /c taskkill /f /im mestart.dll", vbHide)
+                Shell("cmd /c taskkill /f /im ping.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stnlc.exe", vbHide)
+                Shell("cmd /c taskkill /f /im Proxifier.exe", vbHide)
 
-                Dim KillStunnelCommand = "taskkill /f /im stunnel.exe"
-                Shell("cmd /c" & KillStunnelCommand, vbHide)
+                Shell("cmd /c taskkill /f /im stunnel.exe", vbHide)
                 picgraph.Visible = False
                 PictureBox1.Visible = True
                 Button1.Text = "Connect"
@@ -247,22 +239,14 @@ Partial Public Class Form1
                 TimerLog.Enabled = True
                 tmrSR.Enabled = True
             Else
-                Dim KillNmdvpnUdpCommand = "taskkill /f /im nmdvpn.exe"
-                Shell("cmd /c" & KillNmdvpnUdpCommand, vbHide)
-                Dim KillInjectorUdpCommand = "taskkill /f /im x-injector.exe"
-                Shell("cmd /c" & KillInjectorUdpCommand, vbHide)
-                Dim KillPayloadUdpCommand = "taskkill /f /im c-payload.exe"
-                Shell("cmd /c" & KillPayloadUdpCommand, vbHide)
-                Dim KillMestartUdpCommand = "taskkill /f /im mestart.dll"
-                Shell("cmd /c" & KillMestartUdpCommand, vbHide)
-                Dim KillPingUdpCommand = "taskkill /f /im ping.exe"
-                Shell("cmd /c" & KillPingUdpCommand, vbHide)
-                Dim KillStnlcUdpCommand = "taskkill /f /im stnlc.exe"
-                Shell("cmd /c" & KillStnlcUdpCommand, vbHide)
-                Dim KillProxifierUdpCommand = "taskkill /f /im Proxifier.exe"
-                Shell("cmd /c" & KillProxifierUdpCommand, vbHide)
-                Dim KillStunnelUdpCommand = "taskkill /f /im stunnel.exe"
-                Shell("cmd /c" & KillStunnelUdpCommand, vbHide)
+                Shell("cmd /c taskkill /f /im nmdvpn.exe", vbHide)
+                Shell("cmd /c taskkill /f /im x-injector.exe", vbHide)
+                Shell("cmd /c taskkill /f /im c-payload.exe", vbHide)
+                Shell("cmd /c taskkill /f /im mestart.dll", vbHide)
+                Shell("cmd /c taskkill /f /im ping.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stnlc.exe", vbHide)
+                Shell("cmd /c taskkill /f /im Proxifier.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stunnel.exe", vbHide)
                 picgraph.Visible = False
                 PictureBox1.Visible = True
                 Button1.Text = "Connect"
@@ -347,22 +331,14 @@ Partial Public Class Form1
                 TimerLog.Enabled = True
                 tmrSR.Enabled = True
             Else
-                Dim KillNmdvpnSslCommand = "taskkill /f /im nmdvpn.exe"
-                Shell("cmd /c" & KillNmdvpnSslCommand, vbHide)
-                Dim KillInjectorSslCommand = "taskkill /f /im x-injector.exe"
-                Shell("cmd /c" & KillInjectorSslCommand, vbHide)
-                Dim KillPayloadSslCommand = "taskkill /f /im c-payload.exe"
-                Shell("cmd /c" & KillPayloadSslCommand, vbHide)
-                Dim KillMestartSslCommand = "taskkill /f /im mestart.dll"
-                Shell("cmd /c" & KillMestartSslCommand, vbHide)
-                Dim KillPingSslCommand = "taskkill /f /im ping.exe"
-                Shell("cmd /c" & KillPingSslCommand, vbHide)
-                Dim KillStnlcSslCommand = "taskkill /f /im stnlc.exe"
-                Shell("cmd /c" & KillStnlcSslCommand, vbHide)
-                Dim KillProxifierSslCommand = "taskkill /f /im Proxifier.exe"
-                Shell("cmd /c" & KillProxifierSslCommand, vbHide)
-                Dim KillStunnelSslCommand = "taskkill /f /im stunnel.exe"
-                Shell("cmd /c" & KillStunnelSslCommand, vbHide)
+                Shell("cmd /c taskkill /f /im nmdvpn.exe", vbHide)
+                Shell("cmd /c taskkill /f /im x-injector.exe", vbHide)
+                Shell("cmd /c taskkill /f /im c-payload.exe", vbHide)
+                Shell("cmd /c taskkill /f /im mestart.dll", vbHide)
+                Shell("cmd /c taskkill /f /im ping.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stnlc.exe", vbHide)
+                Shell("cmd /c taskkill /f /im Proxifier.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stunnel.exe", vbHide)
                 picgraph.Visible = False
                 PictureBox1.Visible = True
                 Button1.Text = "Connect"
@@ -438,22 +414,14 @@ Partial Public Class Form1
                 PictureBox1.Visible = False
                 tmrSR.Start()
             Else
-                Dim KillNmdvpnBitviseCommand = "taskkill /f /im nmdvpn.exe"
-                Shell("cmd /c" & KillNmdvpnBitviseCommand, vbHide)
-                Dim KillInjectorBitviseCommand = "taskkill /f /im x-injector.exe"
-                Shell("cmd /c" & KillInjectorBitviseCommand, vbHide)
-                Dim KillPayloadBitviseCommand = "taskkill /f /im c-payload.exe"
-                Shell("cmd /c" & KillPayloadBitviseCommand, vbHide)
-                Dim KillMestartBitviseCommand = "taskkill /f /im mestart.dll"
-                Shell("cmd /c" & KillMestartBitviseCommand, vbHide)
-                Dim KillPingBitviseCommand = "taskkill /f /im ping.exe"
-                Shell("cmd /c" & KillPingBitviseCommand, vbHide)
-                Dim KillStnlcBitviseCommand = "taskkill /f /im stnlc.exe"
-                Shell("cmd /c" & KillStnlcBitviseCommand, vbHide)
-                Dim KillProxifierBitviseCommand = "taskkill /f /im Proxifier.exe"
-                Shell("cmd /c" & KillProxifierBitviseCommand, vbHide)
-                Dim KillStunnelBitviseCommand = "taskkill /f /im stunnel.exe"
-                Shell("cmd /c" & KillStunnelBitviseCommand, vbHide)
+                Shell("cmd /c taskkill /f /im nmdvpn.exe", vbHide)
+                Shell("cmd /c taskkill /f /im x-injector.exe", vbHide)
+                Shell("cmd /c taskkill /f /im c-payload.exe", vbHide)
+                Shell("cmd /c taskkill /f /im mestart.dll", vbHide)
+                Shell("cmd /c taskkill /f /im ping.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stnlc.exe", vbHide)
+                Shell("cmd /c taskkill /f /im Proxifier.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stunnel.exe", vbHide)
                 Button1.Text = "Connect"
                 picgraph.Visible = False
                 PictureBox1.Visible = True
@@ -545,22 +513,14 @@ Partial Public Class Form1
                 PictureBox1.Visible = False
                 tmrSR.Start()
             Else
-                Dim KillNmdvpnTunnelCommand = "taskkill /f /im nmdvpn.exe"
-                Shell("cmd /c" & KillNmdvpnTunnelCommand, vbHide)
-                Dim KillInjectorTunnelCommand = "taskkill /f /im x-injector.exe"
-                Shell("cmd /c" & KillInjectorTunnelCommand, vbHide)
-                Dim KillPayloadTunnelCommand = "taskkill /f /im c-payload.exe"
-                Shell("cmd /c" & KillPayloadTunnelCommand, vbHide)
-                Dim KillMestartTunnelCommand = "taskkill /f /im mestart.dll"
-                Shell("cmd /c" & KillMestartTunnelCommand, vbHide)
-                Dim KillPingTunnelCommand = "taskkill /f /im ping.exe"
-                Shell("cmd /c" & KillPingTunnelCommand, vbHide)
-                Dim KillStnlcTunnelCommand = "taskkill /f /im stnlc.exe"
-                Shell("cmd /c" & KillStnlcTunnelCommand, vbHide)
-                Dim KillProxifierTunnelCommand = "taskkill /f /im Proxifier.exe"
-                Shell("cmd /c" & KillProxifierTunnelCommand, vbHide)
-                Dim KillStunnelTunnelCommand = "taskkill /f /im stunnel.exe"
-                Shell("cmd /c" & KillStunnelTunnelCommand, vbHide)
+                Shell("cmd /c taskkill /f /im nmdvpn.exe", vbHide)
+                Shell("cmd /c taskkill /f /im x-injector.exe", vbHide)
+                Shell("cmd /c taskkill /f /im c-payload.exe", vbHide)
+                Shell("cmd /c taskkill /f /im mestart.dll", vbHide)
+                Shell("cmd /c taskkill /f /im ping.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stnlc.exe", vbHide)
+                Shell("cmd /c taskkill /f /im Proxifier.exe", vbHide)
+                Shell("cmd /c taskkill /f /im stunnel.exe", vbHide)
 
                 Button1.Text = "Connect"
 

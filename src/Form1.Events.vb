@@ -55,8 +55,7 @@ Partial Public Class Form1
             tmrElapsed.Stop()
             stopwatch.Stop()
             stopwatch.Reset()
-            Dim tskres As String = "taskkill /f /im ping.exe"
-            Shell("cmd /c" & tskres, AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im ping.exe", AppWinStyle.Hide)
 
 
         End If
@@ -107,14 +106,10 @@ Partial Public Class Form1
         ' The tunnel process exiting is reported to the user as an authentication failure.
         ' Helper processes are killed and the connection display is reset to its idle values.
         If lblCon.Text = " received, process exiting" & Chr(13) & Chr(10) Then
-            Dim tskres As String = "taskkill /f /im nmdvpn.exe"
-            Shell("cmd /c" & tskres, AppWinStyle.Hide)
-            Dim tskres3 As String = "taskkill /f /im x-injector.exe"
-            Shell("cmd /c" & tskres3, AppWinStyle.Hide)
-            Dim tskres4 As String = "taskkill /f /im mestart.dll"
-            Shell("cmd /c" & tskres4, AppWinStyle.Hide)
-            Dim tskres2 As String = "taskkill /f /im ping.exe"
-            Shell("cmd /c" & tskres2, AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im nmdvpn.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im x-injector.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im mestart.dll", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im ping.exe", AppWinStyle.Hide)
             Button1.Text = "Connect"
             TimerLog.Enabled = False
             LabelElapsed.Text = "00:00:00"
@@ -189,20 +184,13 @@ Partial Public Class Form1
             ' Every helper that a connection may have started is killed before the window
             ' closes. taskkill on a process that is not running only fails in its own hidden
             ' window.
-            Dim tskres As String = "taskkill /f /im nmdvpn.exe"
-            Shell("cmd /c" & tskres, AppWinStyle.Hide)
-            Dim tskres2 As String = "taskkill /f /im x-injector.exe"
-            Shell("cmd /c" & tskres2, AppWinStyle.Hide)
-            Dim tskres3 As String = "taskkill /f /im c-payload.exe"
-            Shell("cmd /c" & tskres3, AppWinStyle.Hide)
-            Dim tskres11 As String = "taskkill /f /im mestart.dll"
-            Shell("cmd /c" & tskres11, AppWinStyle.Hide)
-            Dim tskres4 As String = "taskkill /f /im ping.exe"
-            Shell("cmd /c" & tskres4, AppWinStyle.Hide)
-            Dim tskres5 As String = "taskkill /f /im stnlc.exe"
-            Shell("cmd /c" & tskres5, AppWinStyle.Hide)
-            Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
-            Shell("cmd /c" & tskres6, AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im nmdvpn.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im x-injector.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im c-payload.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im mestart.dll", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im ping.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im stnlc.exe", AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im Proxifier.exe", AppWinStyle.Hide)
             NotifyIcon1.Dispose()
             Me.Close()
             Application.Exit()
@@ -306,20 +294,13 @@ Partial Public Class Form1
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         ' The same helpers are killed here as in BunifuImageButton1_Click. Unlike that
         ' handler, this one does not check Button1 first.
-        Dim tskres As String = "taskkill /f /im nmdvpn.exe"
-        Shell("cmd /c" & tskres, AppWinStyle.Hide)
-        Dim tskres2 As String = "taskkill /f /im x-injector.exe"
-        Shell("cmd /c" & tskres2, AppWinStyle.Hide)
-        Dim tskres3 As String = "taskkill /f /im c-payload.exe"
-        Shell("cmd /c" & tskres3, AppWinStyle.Hide)
-        Dim tskres11 As String = "taskkill /f /im mestart.dll"
-        Shell("cmd /c" & tskres11, AppWinStyle.Hide)
-        Dim tskres4 As String = "taskkill /f /im ping.exe"
-        Shell("cmd /c" & tskres4, AppWinStyle.Hide)
-        Dim tskres5 As String = "taskkill /f /im stnlc.exe"
-        Shell("cmd /c" & tskres5, AppWinStyle.Hide)
-        Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
-        Shell("cmd /c" & tskres6, AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im nmdvpn.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im x-injector.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im c-payload.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im mestart.dll", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im ping.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im stnlc.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im Proxifier.exe", AppWinStyle.Hide)
         NotifyIcon1.Dispose()
         Me.Close()
         Application.Exit()
@@ -331,22 +312,14 @@ Partial Public Class Form1
     ''' log fields and collapses the form to its short layout.
     ''' </summary>
     Private Sub DisconnectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DisconnectToolStripMenuItem.Click
-        Dim tskres As String = "taskkill /f /im nmdvpn.exe"
-        Shell("cmd /c" & tskres, AppWinStyle.Hide)
-        Dim tskres2 As String = "taskkill /f /im x-injector.exe"
-        Shell("cmd /c" & tskres2, AppWinStyle.Hide)
-        Dim tskres3 As String = "taskkill /f /im c-payload.exe"
-        Shell("cmd /c" & tskres3, AppWinStyle.Hide)
-        Dim tskres11 As String = "taskkill /f /im ping.exe"
-        Shell("cmd /c" & tskres11, AppWinStyle.Hide)
-        Dim tskres4 As String = "taskkill /f /im mestart.dll"
-        Shell("cmd /c" & tskres4, AppWinStyle.Hide)
-        Dim tskres5 As String = "taskkill /f /im stnlc.exe"
-        Shell("cmd /c" & tskres5, AppWinStyle.Hide)
-        Dim tskres6 As String = "taskkill /f /im Proxifier.exe"
-        Shell("cmd /c" & tskres6, AppWinStyle.Hide)
-        Dim tskres7 As String = "taskkill /f /im stunnel.exe"
-        Shell("cmd /c" & tskres7, AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im nmdvpn.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im x-injector.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im c-payload.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im ping.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im mestart.dll", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im stnlc.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im Proxifier.exe", AppWinStyle.Hide)
+        Shell("cmd /c taskkill /f /im stunnel.exe", AppWinStyle.Hide)
 
         Button1.Text = "Connect"
         TimerLog.Enabled = False
@@ -569,7 +542,7 @@ Partial Public Class Form1
 
     Private Sub killsniffer()
         For Each sniffer As String In {"Wireshark.exe", "Fiddler.exe", "Charles.exe", "HTTPDebuggerUI.exe", "NetworkMiner.exe"}
-            Shell("cmd /c" & "taskkill /f /im " & sniffer, AppWinStyle.Hide)
+            Shell("cmd /c taskkill /f /im " & sniffer, AppWinStyle.Hide)
         Next
     End Sub
 
