@@ -90,7 +90,7 @@ Partial Public Class Form1
         Me.DataBox = New System.Windows.Forms.TextBox()
         Me.bidek = New System.Windows.Forms.TextBox()
         Me.FirstExtraTextBox = New System.Windows.Forms.TextBox()
-        Me.SecondExtraTextBox = New System.Windows.Forms.TextBox()
+        Me.pingholder = New System.Windows.Forms.TextBox()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
@@ -298,12 +298,12 @@ Partial Public Class Form1
         'Holders: hidden values that the code reads and writes
         '
         Me.Panel3.Visible = False
-        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.updateholder, Me.offver, Me.onver, Me.logholder, Me.lblCon, Me.myLogs, Me.jsonreader, Me.jsonstring, Me.encryptString, Me.confholder, Me.DataBox, Me.bidek, Me.FirstExtraTextBox, Me.SecondExtraTextBox, Me.TextBox3, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8, Me.TextBox9, Me.TextBox10, Me.TextBox11, Me.op1, Me.op2, Me.op3, Me.op4, Me.sportholder, Me.messageholder, Me.portholder, Me.proxyholder, Me.payloadholder, Me.serverholder, Me.sniholder, Me.Button3})
+        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.updateholder, Me.offver, Me.onver, Me.logholder, Me.lblCon, Me.myLogs, Me.jsonreader, Me.jsonstring, Me.encryptString, Me.confholder, Me.DataBox, Me.bidek, Me.FirstExtraTextBox, Me.pingholder, Me.TextBox3, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8, Me.TextBox9, Me.TextBox10, Me.TextBox11, Me.op1, Me.op2, Me.op3, Me.op4, Me.sportholder, Me.messageholder, Me.portholder, Me.proxyholder, Me.payloadholder, Me.serverholder, Me.sniholder, Me.Button3})
         Me.myLogs.Multiline = True
         Me.myLogs.MaxLength = 0
         Me.bidek.Text = "2"
         Me.TextBox5.Text = "True"
-        Me.SecondExtraTextBox.Text = "False"
+        Me.pingholder.Text = "False"
         '
         'Timers
         '
@@ -340,7 +340,7 @@ Partial Public Class Form1
         '
         'Form1
         '
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(48, 48, 48)
         Me.ForeColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(560, 426)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel1, Me.accountPanel, Me.Label16, Me.BunifuDropdown1, Me.Label17, Me.vpnServer, Me.Label18, Me.vpnNetwork, Me.Label9, Me.BunifuDropdown2, Me.Label11, Me.BunifuDropdown3, Me.BunifuSwitch1, Me.cp1, Me.Label10, Me.BunifuSwitch2, Me.cp3, Me.Label14, Me.ButtonBlue2, Me.ButtonBlue3, Me.Label15, Me.Label13, Me.Button1, Me.PictureBox1, Me.picgraph, Me.statuspanel2, Me.menupanel, Me.Panel3})
@@ -394,7 +394,7 @@ Partial Public Class Form1
     Friend WithEvents TextBox6 As TextBox
     Friend WithEvents bidek As TextBox
     Friend WithEvents Textbox2 As Bunifu.Framework.UI.BunifuMaterialTextbox
-    Friend WithEvents SecondExtraTextBox As TextBox
+    Friend WithEvents pingholder As TextBox
     Friend WithEvents FirstExtraTextBox As TextBox
     Friend WithEvents ValueLabel As Label
     Friend WithEvents BunifuDragControl2 As Bunifu.Framework.UI.BunifuDragControl

@@ -9,16 +9,11 @@ Partial Public Class Form1
     'LOG HOLDER
     Private Sub logholder_TextChanged(sender As Object, e As EventArgs) Handles logholder.TextChanged
 
-        Dim mytextresult As String
-        Dim orig As String
-        Dim testextract(10000) As String
-        orig = logholder.Text
         ' Only the last 28 characters of the log are kept, and the checks below compare
         ' against that tail. A matching tail is 26 visible characters plus CR LF. For example,
         ' "ization Sequence Completed" (26) followed by Chr(13) Chr(10) makes 28, so a line
         ' that isn't the last one, or that lacks CR LF, never matches.
-        mytextresult = Microsoft.VisualBasic.Right(orig, 28)
-        lblCon.Text = mytextresult
+        lblCon.Text = Microsoft.VisualBasic.Right(logholder.Text, 28)
 
         Try
             ' Opening log.txt for Output truncates it to zero length, so it is emptied every
@@ -83,7 +78,7 @@ Partial Public Class Form1
 
             ' The ping is started with -t, so it runs until killed. That is why ping.exe is
             ' killed on restart, on process exit and on disconnect.
-            If SecondExtraTextBox.Text = "True" Then
+            If pingholder.Text = "True" Then
                 Shell("cmd /c ping " & ConfigurationManager.AppSettings("KeepAliveHost") & " -t", AppWinStyle.Hide)
             Else
             End If

@@ -7,8 +7,6 @@ Imports System.Security.Cryptography
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         ' The whole log is copied every tick, and the caret is moved to the end so the newest

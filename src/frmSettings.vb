@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The settings dialog: it edits the values that Form1 reads when it connects. TextBox5 and
-''' SecondExtraTextBox hold "True" or "False"; TextBox3 and TextBox4 the custom proxy.
+''' pingholder hold "True" or "False"; TextBox3 and TextBox4 the custom proxy.
 ''' </summary>
 Public Class frmSettings
     Inherits System.Windows.Forms.Form
@@ -29,14 +29,14 @@ Public Class frmSettings
         ServerProxyCheck.Checked = Form1.TextBox5.Text = "True"
         ProxyHostBox.Text = Form1.TextBox3.Text
         ProxyPortBox.Text = Form1.TextBox4.Text
-        KeepAliveCheck.Checked = Form1.SecondExtraTextBox.Text = "True"
+        KeepAliveCheck.Checked = Form1.pingholder.Text = "True"
     End Sub
 
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         Form1.TextBox5.Text = ServerProxyCheck.Checked.ToString()
         Form1.TextBox3.Text = ProxyHostBox.Text
         Form1.TextBox4.Text = ProxyPortBox.Text
-        Form1.SecondExtraTextBox.Text = KeepAliveCheck.Checked.ToString()
+        Form1.pingholder.Text = KeepAliveCheck.Checked.ToString()
         DialogResult = DialogResult.OK
     End Sub
 End Class

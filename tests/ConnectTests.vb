@@ -133,7 +133,7 @@ Public Class ConnectTests
                  Click(main.BunifuImageButton5)
              End Sub)
         Assert.Equal("True|old.example|81|False", shown)
-        Assert.Equal({"False", "proxy.custom.example", "3128", "True"}, OnUi(Function() {main.TextBox5.Text, main.TextBox3.Text, main.TextBox4.Text, main.SecondExtraTextBox.Text}))
+        Assert.Equal({"False", "proxy.custom.example", "3128", "True"}, OnUi(Function() {main.TextBox5.Text, main.TextBox3.Text, main.TextBox4.Text, main.pingholder.Text}))
         Click(main.BunifuSwitch1)
         Connect(0, 1)
         Assert.Equal({"sg1.premium.brademex.example", "proxy.custom.example", "3128"}, File.ReadAllText(App & "/lib/custom-proxy.dat").Split({vbCrLf}, StringSplitOptions.None))
@@ -143,7 +143,7 @@ Public Class ConnectTests
         Click(main.BunifuSwitch1)
         OnUi(Sub()
                  main.TextBox5.Text = "True"
-                 main.SecondExtraTextBox.Text = "False"
+                 main.pingholder.Text = "False"
              End Sub)
     End Sub
 
